@@ -551,6 +551,7 @@ gt_Active_Done:
 
         End Try
         mbUpdateFromCellChangeIsRunning = False
+        mEnableAddSegmentButton()
     End Sub
 
     ''' <summary>
@@ -1019,6 +1020,7 @@ gt_Active_Done:
         mAdjustMinMaxForSegmentLengthChange(oCell)
 
         mCreateDynamicSegments()
+        mEnableAddSegmentButton()
 
     End Sub
 
