@@ -107,6 +107,20 @@ Public Class DefineSegmentsTests
     End Sub
 
     <Fact>
+    Public Sub StartTrackBarAndTypedStartSetTheStart()
+        mDrag(0, "Set Segment Length", 60)
+
+        mDrag(0, "Set Start Distance", 30)
+        Assert.Equal(30, mCell(0, "Start Distance").Value)
+        Assert.Equal(70, mTrackBar(0, "Set Segment Length").MaxValue)
+
+        mType(0, "Start Distance", "50", True)
+        Assert.Equal(39, mCell(0, "Start Distance").Value)
+        Assert.Equal(39, mTrackBar(0, "Set Start Distance").Value)
+        Assert.Equal(61, mTrackBar(0, "Set Segment Length").MaxValue)
+    End Sub
+
+    <Fact>
     Public Sub RxToSegmentEnablesPrescribe()
         Dim oBox As CheckBox = moGrid.Controls.OfType(Of CheckBox)().Single(Function(c) c.Tag Is mCell(0, "Rx to Segment"))
 
