@@ -244,10 +244,10 @@ Public Class frmDynamicSegmentationWiz
                     iStartDistance = iMin
                 End If
                 If iStartDistance > iMax Then 'move to end in order to fit current length in
-                    If iSegmentLength > iMax Then
+                    If iSegmentLength > mCurrentLinePartLength(oRow) Then
                         iStartDistance = 0 'this segment too big for the part
                     Else
-                        iStartDistance = iMax - iSegmentLength
+                        iStartDistance = iMax
                     End If
                 End If
                 oRow.Cells("Start Distance").Value = iStartDistance
@@ -741,9 +741,9 @@ gt_Active_Done:
         oTrackBar = oEditor.EditingControl
         oTrackBarContainer = oEditor.RenderingControl
 
-        ' With no next segment this is the part length minus this start. For example, a part of
-        ' 100 and a start of 30 allow a length of up to 70.
-        oTrackBar.MaxValue = iShapePartLength - iStartDistance - CInt(oCell.Text)
+        ' This is the next segment's start, or with no next segment the part length, minus this
+        ' start. For example, a part of 100 and a start of 30 allow a length of up to 70.
+        oTrackBar.MaxValue = If(iStartDistance > 0, iStartDistance, iShapePartLength) - CInt(oCell.Text)
         oTrackBarContainer.MaxValue = oTrackBar.MaxValue
         oSetCell.Refresh()
     End Sub
@@ -1001,7 +1001,7 @@ gt_Active_Done:
         oSegment.Cells("Set Start Distance").Value = iNewStartDistance
         oSegment.Cells("Set Segment Length").Value = iTotalDistance
         iNewPartLenght = CInt(Fix(mCurrentLinePartLength(oSegment)))
-        iPartLenght = iNewPartLenght - iStartDistance - iTotalDistance
+        iPartLenght = iNewPartLenght - iTotalDistance
         oCell = oSegment.Cells("Set Start Distance")
         mSetupTrackBarForCell(oCell, iNewStartDistance, iPartLenght)
         oCell = oSegment.Cells("Set Segment Length")

@@ -118,6 +118,11 @@ Public Class DefineSegmentsTests
         Assert.Equal(39, mCell(0, "Start Distance").Value)
         Assert.Equal(39, mTrackBar(0, "Set Start Distance").Value)
         Assert.Equal(61, mTrackBar(0, "Set Segment Length").MaxValue)
+
+        mDrag(0, "Set Segment Length", 30)
+        mFind(Of Button)("btnAddRow").PerformClick()
+        mDrag(0, "Set Start Distance", 20)
+        Assert.Equal(49, mTrackBar(0, "Set Segment Length").MaxValue)
     End Sub
 
     <Fact>
