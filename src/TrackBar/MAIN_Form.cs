@@ -8,8 +8,8 @@ namespace Trackbar
 	{
 		const int WM_COMMAND = 0x0111;
 
-		double[] TV = new double[10];
-		IntPtr[] TH = new IntPtr[10];
+		double[] bandLevels = new double[10];
+		IntPtr[] bandHandles = new IntPtr[10];
 
 		public MAIN_Form()
 		{
@@ -18,34 +18,33 @@ namespace Trackbar
 
 		void MAIN_Load(object sender, EventArgs e)
 		{
-			// Slot i of TV and TH must refer to the same band, because the lookup below maps a
-			// band's handle back to its stored level by index.
-			TV[0] = TRACK_80.Value;
-			TH[0] = TRACK_80.Handle;
-			TV[1] = TRACK_170.Value;
-			TH[1] = TRACK_170.Handle;
-			TV[2] = TRACK_310.Value;
-			TH[2] = TRACK_310.Handle;
-			TV[3] = TRACK_600.Value;
-			TH[3] = TRACK_600.Handle;
-			TV[4] = TRACK_1K.Value;
-			TH[4] = TRACK_1K.Handle;
-			TV[5] = TRACK_3K.Value;
-			TH[5] = TRACK_3K.Handle;
-			TV[6] = TRACK_6K.Value;
-			TH[6] = TRACK_6K.Handle;
-			TV[7] = TRACK_10K.Value;
-			TH[7] = TRACK_10K.Handle;
-			TV[8] = TRACK_12K.Value;
-			TH[8] = TRACK_12K.Handle;
-			TV[9] = TRACK_14K.Value;
-			TH[9] = TRACK_14K.Handle;
+			// Slot i of bandLevels and bandHandles must refer to the same band, because the lookup
+			// below maps a band's handle back to its stored level by index.
+			bandLevels[0] = TRACK_80.Value;
+			bandHandles[0] = TRACK_80.Handle;
+			bandLevels[1] = TRACK_170.Value;
+			bandHandles[1] = TRACK_170.Handle;
+			bandLevels[2] = TRACK_310.Value;
+			bandHandles[2] = TRACK_310.Handle;
+			bandLevels[3] = TRACK_600.Value;
+			bandHandles[3] = TRACK_600.Handle;
+			bandLevels[4] = TRACK_1K.Value;
+			bandHandles[4] = TRACK_1K.Handle;
+			bandLevels[5] = TRACK_3K.Value;
+			bandHandles[5] = TRACK_3K.Handle;
+			bandLevels[6] = TRACK_6K.Value;
+			bandHandles[6] = TRACK_6K.Handle;
+			bandLevels[7] = TRACK_10K.Value;
+			bandHandles[7] = TRACK_10K.Handle;
+			bandLevels[8] = TRACK_12K.Value;
+			bandHandles[8] = TRACK_12K.Handle;
+			bandLevels[9] = TRACK_14K.Value;
+			bandHandles[9] = TRACK_14K.Handle;
 		}
 
 		void TRACK_ValueChanged(object sender, EventArgs e)
 		{
 			SK_TRACK TRACK = (SK_TRACK)sender;
-			string name = TRACK.Name;
 			double val = TRACK.Value;
 
 			switch (TRACK.Name)
@@ -72,32 +71,32 @@ namespace Trackbar
 			{
 				// Master 50 gives a factor of 1.0, so the stored levels show unchanged; master 100
 				// doubles them (stored 60 becomes 120) and master 0 sets every band to 0.
-				double Delta = TRACK.Value / 50.0;
+				double factor = TRACK.Value / 50.0;
 
 				// Drawing stays off while all ten bands change, so the panel repaints once at the
 				// end.
 				Api.ControlDrawingDisable(VISTA_Panel.Handle);
 
-				TRACK_80.Value = TV[0] * Delta;
-				TRACK_170.Value = TV[1] * Delta;
-				TRACK_310.Value = TV[2] * Delta;
-				TRACK_600.Value = TV[3] * Delta;
-				TRACK_1K.Value = TV[4] * Delta;
-				TRACK_3K.Value = TV[5] * Delta;
-				TRACK_6K.Value = TV[6] * Delta;
-				TRACK_10K.Value = TV[7] * Delta;
-				TRACK_12K.Value = TV[8] * Delta;
-				TRACK_14K.Value = TV[9] * Delta;
+				TRACK_80.Value = bandLevels[0] * factor;
+				TRACK_170.Value = bandLevels[1] * factor;
+				TRACK_310.Value = bandLevels[2] * factor;
+				TRACK_600.Value = bandLevels[3] * factor;
+				TRACK_1K.Value = bandLevels[4] * factor;
+				TRACK_3K.Value = bandLevels[5] * factor;
+				TRACK_6K.Value = bandLevels[6] * factor;
+				TRACK_10K.Value = bandLevels[7] * factor;
+				TRACK_12K.Value = bandLevels[8] * factor;
+				TRACK_14K.Value = bandLevels[9] * factor;
 
 				Api.ControlDrawingEnable(VISTA_Panel.Handle);
 			}
 			else
 			{
-				for (int i = TH.GetLowerBound(0); i <= TH.GetUpperBound(0); i++)
+				for (int i = bandHandles.GetLowerBound(0); i <= bandHandles.GetUpperBound(0); i++)
 				{
-					if (TH[i] == h_trk)
+					if (bandHandles[i] == h_trk)
 					{
-						TV[i] = TRACK.Value;
+						bandLevels[i] = TRACK.Value;
 						break;
 					}
 				}
