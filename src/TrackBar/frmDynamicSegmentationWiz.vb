@@ -16,7 +16,7 @@ Public Class frmDynamicSegmentationWiz
 #End Region
 
 #Region "Private Constants"
-    Private Const csSegmentLable As String = "SegmentLabel"
+    Private Const csSegmentLabel As String = "SegmentLabel"
     Private Const csEditing As String = "Editing"
     Private Const csEditingYes As String = "Yes"
     Private Const csEditingNo As String = "No"
@@ -73,7 +73,7 @@ Public Class frmDynamicSegmentationWiz
     Private Sub frmDynamicSegmentationWiz_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmDynamicSegmentationWiz_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim sShapeType As String
 
         If meSourceMode = EnumSourceShapeMode.LineMode Then
@@ -173,7 +173,7 @@ Public Class frmDynamicSegmentationWiz
     End Sub
 
     Private Sub mRenumberSegmentsAfterDeleteRow()
-        Dim iPart, iTotalDistanceUsed, iPartLenght, iDistanceUsed As Integer
+        Dim iPart, iTotalDistanceUsed, iPartLength, iDistanceUsed As Integer
         Dim iPartId As Integer = 0
         Dim oEditor As UltraWinEditors.UltraControlContainerEditor
         Dim uoBand As UltraWinGrid.UltraGridBand = ugrSegments.DisplayLayout.Bands(0)
@@ -313,11 +313,11 @@ gt_Active_Done:
         miShapePartId = CInt(oRow.Cells("ShapePartId").Value)
         miFeatureKey = CInt(oRow.Cells("FeatureKey").Value)
 
-        mSetSelecteShapePartStyle()
+        mSetSelectedShapePartStyle()
         mCreateDynamicSegments()
     End Sub
 
-    Private Sub mSetSelecteShapePartStyle()
+    Private Sub mSetSelectedShapePartStyle()
 
     End Sub
 
@@ -775,12 +775,12 @@ gt_Active_Done:
     Private Sub mEnableAddSegmentButton()
         Dim bEnable As Boolean = False
         Dim oActiveGridRow, oSegmentGridRow As UltraWinGrid.UltraGridRow
-        Dim iStartDistance, iSegmentLength, iShapePartLnghth As Integer
-        Dim dShapePartLnghth As Double
+        Dim iStartDistance, iSegmentLength, iShapePartLength As Integer
+        Dim dShapePartLength As Double
         oActiveGridRow = ugrSegments.ActiveRow
         iStartDistance = 0
         iSegmentLength = 0
-        iShapePartLnghth = 0
+        iShapePartLength = 0
         If Not IsNothing(oActiveGridRow) Then
             For Each oSegmentGridRow In ugrSegments.Rows
                 If CInt(oSegmentGridRow.Cells("FeatureKey").Value) = CInt(oActiveGridRow.Cells("FeatureKey").Value) Then
@@ -792,9 +792,9 @@ gt_Active_Done:
                 End If
             Next
 
-            dShapePartLnghth = mCurrentLinePartLength(oActiveGridRow)
-            iShapePartLnghth = CInt(Fix(dShapePartLnghth))
-            If iShapePartLnghth - (iStartDistance + iSegmentLength) > 1 Then
+            dShapePartLength = mCurrentLinePartLength(oActiveGridRow)
+            iShapePartLength = CInt(Fix(dShapePartLength))
+            If iShapePartLength - (iStartDistance + iSegmentLength) > 1 Then
                 bEnable = True
             End If
         End If
@@ -939,8 +939,8 @@ gt_Active_Done:
         Dim oSegment As UltraWinGrid.UltraGridRow
         Dim oSegmentTable As DataTable = oLineSegmentDs.Tables("Segments")
         Dim oRow As DataRow = oSegmentTable.NewRow
-        Dim iStartDistance, iSegmentLenght, iPartLenght, iTotalDistance, iSequence As Integer
-        Dim iNewStartDistance, iNewPartLenght As Integer
+        Dim iStartDistance, iSegmentLength, iPartLength, iTotalDistance, iSequence As Integer
+        Dim iNewStartDistance, iNewPartLength As Integer
         Dim oBand As UltraWinGrid.UltraGridBand
         Dim oCell As UltraWinGrid.UltraGridCell
         Dim oEditor As UltraWinEditors.UltraControlContainerEditor
@@ -956,18 +956,18 @@ gt_Active_Done:
         If Not IsNothing(oSegment) Then
             sFeature = oSegment.Cells("Feature").Text
             iSequence = CInt(oSegment.Cells("Segment").Value) + 1
-            iPartLenght = CInt(Fix(mCurrentLinePartLength(oSegment)))
+            iPartLength = CInt(Fix(mCurrentLinePartLength(oSegment)))
             iStartDistance = CInt(oSegment.Cells("Start Distance").Text)
-            iSegmentLenght = CInt(oSegment.Cells("Segment Length").Text)
+            iSegmentLength = CInt(oSegment.Cells("Segment Length").Text)
             ' The new segment starts where the last one ends. For example, a part of 100 with a
             ' last segment at start 20 and length 30 gives a new start of 50 and a new length of
             ' 50.
-            If iStartDistance + iSegmentLenght + 0 < iPartLenght Then
-                iNewStartDistance = iStartDistance + iSegmentLenght + 0
+            If iStartDistance + iSegmentLength + 0 < iPartLength Then
+                iNewStartDistance = iStartDistance + iSegmentLength + 0
             Else
                 iNewStartDistance = iStartDistance
             End If
-            iTotalDistance = iPartLenght - iStartDistance - iSegmentLenght
+            iTotalDistance = iPartLength - iStartDistance - iSegmentLength
             oCell = oSegment.Cells("Set Start Distance")
             oEditor = oCell.EditorComponent
             oTrackBar = oEditor.EditingControl
@@ -1000,10 +1000,10 @@ gt_Active_Done:
         oSegment = ugrSegments.Rows(ugrSegments.Rows.Count - 1)
         oSegment.Cells("Set Start Distance").Value = iNewStartDistance
         oSegment.Cells("Set Segment Length").Value = iTotalDistance
-        iNewPartLenght = CInt(Fix(mCurrentLinePartLength(oSegment)))
-        iPartLenght = iNewPartLenght - iTotalDistance
+        iNewPartLength = CInt(Fix(mCurrentLinePartLength(oSegment)))
+        iPartLength = iNewPartLength - iTotalDistance
         oCell = oSegment.Cells("Set Start Distance")
-        mSetupTrackBarForCell(oCell, iNewStartDistance, iPartLenght)
+        mSetupTrackBarForCell(oCell, iNewStartDistance, iPartLength)
         oCell = oSegment.Cells("Set Segment Length")
         ' A new segment's length can range from 1 up to the distance remaining in the part.
         mSetupTrackBarForCell(oCell, 1, iTotalDistance)
@@ -1034,19 +1034,19 @@ gt_Active_Done:
     ''' length for each match, so the caller passes the starting value.
     ''' </summary>
     Private Function mGetLastSegmentRow(ByVal iFeatureKey As Integer, ByVal iPartId As Integer, ByRef iDistanceUsed As Integer) As UltraWinGrid.UltraGridRow
-        Dim bRet As UltraWinGrid.UltraGridRow = Nothing
+        Dim oRet As UltraWinGrid.UltraGridRow = Nothing
 
         Dim oBand As UltraWinGrid.UltraGridBand = ugrSegments.DisplayLayout.Bands(0)
         Dim oRow As UltraWinGrid.UltraGridRow
         For Each oRow In oBand.GetRowEnumerator(Infragistics.Win.UltraWinGrid.GridRowType.DataRow)
             If CInt(oRow.Cells("FeatureKey").Value) = iFeatureKey And CInt(oRow.Cells("ShapePartId").Value) = iPartId Then
                 iDistanceUsed = iDistanceUsed + CInt(oRow.Cells("Segment Length").Value) + CInt(oRow.Cells("Start Distance").Value)
-                bRet = oRow
-            ElseIf Not IsNothing(bRet) Then
+                oRet = oRow
+            ElseIf Not IsNothing(oRet) Then
                 Exit For
             End If
         Next
-        Return bRet
+        Return oRet
     End Function
 
 
