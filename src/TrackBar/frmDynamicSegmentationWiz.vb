@@ -263,17 +263,15 @@ Public Class frmDynamicSegmentationWiz
         Next
 
         ugrSegments.Rows.ExpandAll(True)
-        Dim oBandA As UltraWinGrid.UltraGridBand
-        oBandA = ugrSegments.DisplayLayout.Bands(0)
         ugrSegments.DisplayLayout.Override.HeaderClickAction = UltraWinGrid.HeaderClickAction.[Select]
 
         ' The adjacency checks in the min/max adjustment methods and in mGetLastSegmentRow rely on
         ' this sort order.
-        oBandA.SortedColumns.Clear()
-        oBandA.SortedColumns.Add("FeatureKey", False, False)
-        oBandA.SortedColumns.Add("Feature", False, False)
-        oBandA.SortedColumns.Add("Part", False, False)
-        oBandA.SortedColumns.Add("Segment", False, False)
+        oBand.SortedColumns.Clear()
+        oBand.SortedColumns.Add("FeatureKey", False, False)
+        oBand.SortedColumns.Add("Feature", False, False)
+        oBand.SortedColumns.Add("Part", False, False)
+        oBand.SortedColumns.Add("Segment", False, False)
 
 
         ' Activating a row raises AfterRowActivate, which caches its FeatureKey and ShapePartId.
@@ -583,7 +581,7 @@ gt_Active_Done:
 
             oDataRow("Part") = (iShapePartId + 1).ToString
 
-            oDataRow("Segment") = iSegmentNumber.ToString '1 baseED
+            oDataRow("Segment") = iSegmentNumber.ToString '1 based
 
             oDataRow("Start Distance") = 0
 
@@ -610,7 +608,6 @@ gt_Active_Done:
                         oDataRow("Rx to Segment") = False
                         oDataRow("Feature") = oFeature.ColumnValues(msNameColumn)
                         oDataRow("FeatureKey") = oFeature.ColumnValues(msFeatureKeyColumn)
-                        oDataRow("Rx to Segment") = False
                         oDataRow("Part") = lineSegmentLoop.ShapePartId.ToString
                         oDataRow("Segment") = lineSegmentLoop.Segment.ToString
                         oDataRow("Start Distance") = lineSegmentLoop.StartDistance
@@ -721,7 +718,7 @@ gt_Active_Done:
         iStartDistance = 0
         ' iStartDistance picks up the next segment's start here and stays 0 when no next segment
         ' of the same feature and part exists.
-        If oCell.Row.Index >= 0 And oCell.Row.Index < ugrSegments.Rows.Count - 1 Then   'set max push for succussor start values
+        If oCell.Row.Index >= 0 And oCell.Row.Index < ugrSegments.Rows.Count - 1 Then   'set max push for successor start values
             oNextGridRow = ugrSegments.Rows(oCell.Row.Index + 1)
             If CInt(oCell.Row.Cells("FeatureKey").Text) = CInt(oNextGridRow.Cells("FeatureKey").Text) Then
                 If CInt(oCell.Row.Cells("ShapePartId").Text) = CInt(oNextGridRow.Cells("ShapePartId").Text) Then
@@ -776,7 +773,6 @@ gt_Active_Done:
         Dim bEnable As Boolean = False
         Dim oActiveGridRow, oSegmentGridRow As UltraWinGrid.UltraGridRow
         Dim iStartDistance, iSegmentLength, iShapePartLength As Integer
-        Dim dShapePartLength As Double
         oActiveGridRow = ugrSegments.ActiveRow
         iStartDistance = 0
         iSegmentLength = 0
@@ -792,8 +788,7 @@ gt_Active_Done:
                 End If
             Next
 
-            dShapePartLength = mCurrentLinePartLength(oActiveGridRow)
-            iShapePartLength = CInt(Fix(dShapePartLength))
+            iShapePartLength = CInt(Fix(mCurrentLinePartLength(oActiveGridRow)))
             If iShapePartLength - (iStartDistance + iSegmentLength) > 1 Then
                 bEnable = True
             End If
@@ -962,8 +957,8 @@ gt_Active_Done:
             ' The new segment starts where the last one ends. For example, a part of 100 with a
             ' last segment at start 20 and length 30 gives a new start of 50 and a new length of
             ' 50.
-            If iStartDistance + iSegmentLength + 0 < iPartLength Then
-                iNewStartDistance = iStartDistance + iSegmentLength + 0
+            If iStartDistance + iSegmentLength < iPartLength Then
+                iNewStartDistance = iStartDistance + iSegmentLength
             Else
                 iNewStartDistance = iStartDistance
             End If
